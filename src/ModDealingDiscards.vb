@@ -13,7 +13,7 @@ Module ModDealingDiscards
                 TheCards(J).Location = New Point(SideToSidePos, TopPos)
                 SideToSidePos = SideToSidePos + 0.51
                 TopPos = TopPos + 0.51
-                Card.Image = My.Resources.CB1
+                TheCards(J).Image = My.Resources.CB1
             End If
         Next J
 

@@ -277,7 +277,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
     Private Sub Table_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         InitialiseCards() ' Should all be clear here apart from Im internals
-        SortPlacePack() 'Make things look pretty
+        PlacePackDeal() 'Make things look pretty
         LblBotName.Text = My.Settings.RobotsName
         LblPName.Text = My.Settings.PlayersName
         LblNameB.Text = My.Settings.RobotsName
@@ -294,7 +294,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
             TheCards(Z).Visible = False
         Next Z
 
-        SortPlacePack() 'Move Stock to Centre
+        PlacePackDeal() 'Move Stock to Centre
 
         ' The speed is read once at load. A change from the Speed menu is saved to settings and
         ' takes effect in DelayMS only when this value is read again.

@@ -149,12 +149,16 @@ Module ModRobot
             Cards(C).MeldedB = True
             If C = MultipleIndexTakenR Then MultipleIndexTakenR = 0
         Next C
+        RecountRobot()
+        ' SortMeldsRun lays out sets too, and it ends the round when this meld empties the hand.
+        SortMeldsRun([ME])
+    End Sub
+
+    Private Sub RecountRobot()
         NCHand(2) = GetNumCardsHand(Players.Robot)
         MeldPoints(2) = GetMeldScores(Players.Robot)
         PointsHand(2) = GetPointsHand(Players.Robot)
         Table.LblMeldScoresB.Text = "Meld Points: " & MeldPoints(2)
-        ' SortMeldsRun lays out sets too, and it ends the round when this meld empties the hand.
-        SortMeldsRun([ME])
     End Sub
 
     ''' <summary>
@@ -181,10 +185,7 @@ Module ModRobot
                             Cards(C).MeldedB = True
                             Cards(C).Position = CardPosition.InMeld
                             Cards(C).InMeld(M) = True
-                            NCHand(2) = GetNumCardsHand(Players.Robot)
-                            MeldPoints(2) = GetMeldScores(Players.Robot)
-                            PointsHand(2) = GetPointsHand(Players.Robot)
-                            Table.LblMeldScoresB.Text = "Meld Points: " & MeldPoints(2)
+                            RecountRobot()
                             SortMeldsRun(M)
                             Exit Sub
                         End If

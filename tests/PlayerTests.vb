@@ -282,6 +282,22 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
+    Public Sub Exit_and_closing_ask_first_and_No_keeps_the_game_open()
+        OnTable(
+            Sub()
+                NewGamePlayerFirst()
+                Answer = DialogResult.No
+                TheTable.ExitToolStripMenuItem1.PerformClick()
+                Assert.True(SeenAny("Really Leave"))
+                TheTable.Close()
+                Assert.True(SeenAny("Confirm closure"))
+                Assert.True(TheTable.Visible)
+                Assert.False(TheTable.IsDisposed)
+                Assert.True(GameStarted)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Statistics_are_shown_and_erased_only_on_Yes()
         OnTable(
             Sub()

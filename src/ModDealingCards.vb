@@ -173,8 +173,8 @@ Module ModDealingCards
         Dim CardRv As Short
         Dim CardSel As Boolean = False
         Do Until CardSel = True
-            ' Rounding gives 0 to 52. 0 is not a card number, so it is drawn again.
-            CardRv = CType((Rnd() * 52), Short)
+            ' Int gives 0 to 51, so each of the 52 card numbers is equally likely.
+            CardRv = CType(Int(Rnd() * 52) + 1, Short)
             If CardRv <> 0 Then
                 If Cards(CardRv).Position = CardPosition.InStock Then
                     CardSel = True
@@ -187,8 +187,8 @@ Module ModDealingCards
         Randomize()
 
         If GameStarted = False Then
-            ' Rounding gives 0, 1 or 2. 0 is folded into 1, so only 1 or 2 remain.
-            Dim PVR As Byte = CType((Rnd() * 2), Byte)
+            ' Int gives 0 or 1, so 1 and 2 are equally likely.
+            Dim PVR As Byte = CType(Int(Rnd() * 2) + 1, Byte)
             If PVR = 0 Then PVR = 1
             ' The robot deals here, so the player, as non-dealer, plays first.
             If PVR = 1 Then

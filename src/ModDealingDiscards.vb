@@ -35,8 +35,8 @@ Module ModDealingDiscards
                 TheCards(HandDiscards(K).CardNumber).Image = My.Resources.CB1
                 TheCards(HandDiscards(K).CardNumber).Location = New Point(246, 165)
                 TheCards(HandDiscards(K).CardNumber).BringToFront()
-                SortDiscard()
                 Cards(HandDiscards(K).CardNumber).Position = CardPosition.BotsHand
+                SortDiscard()
                 NCHand(2) = ModDealingCards.GetNumCardsHand(Players.Robot)
                 NCInDiscard = GetNumCardsDiscard()
                 Table.LblDiscards.Text = "Discards: " & CStr(NCInDiscard)

@@ -423,7 +423,8 @@ Module ModMelding
                 AnyWinner()
             End If
         ElseIf Melds(MeldsIndex).MeldRuns = True AndAlso _
-        Cards(TheRaisedCard).Suit = Melds(MeldsIndex).TheMeldSuit Then
+        Cards(TheRaisedCard).Suit = Melds(MeldsIndex).TheMeldSuit AndAlso _
+        Cards(TheRaisedCard).Value = Cards(Melds(MeldsIndex).TheTopCard).Value - 1 Then
             Table.LblMeldScoresP.Text = "Meld Points " & MeldPoints(1)
             'If the raised card's numeric value is Less than number of top by one
             'So the top card (3) is greater by the raised card (2)
@@ -456,9 +457,9 @@ Module ModMelding
         ElseIf Melds(MeldsIndex).MeldRuns = True AndAlso _
         Cards(TheRaisedCard).Suit = Melds(MeldsIndex).TheMeldSuit AndAlso _
         ((Cards(TheRaisedCard).Value = Values.Ace And _
-        Cards(Melds(MeldsIndex).TheBottomCard).Value - 12) Or _
+        Cards(Melds(MeldsIndex).TheBottomCard).Value - 12 = Values.Ace) Or _
         (Cards(TheRaisedCard).Value = Values.Ace And _
-        Cards(Melds(MeldsIndex).TheTopCard).Value - 11)) Then
+        Cards(Melds(MeldsIndex).TheTopCard).Value - 11 = Values.Ace)) Then
             Melds(MeldsIndex).NumCardsMelded += 1
             Cards(TheRaisedCard).MeldedP = True
             Cards(TheRaisedCard).Position = CardPosition.InMeld   'array structure
@@ -484,7 +485,7 @@ Module ModMelding
         Cards(TheRaisedCard).Suit = Melds(MeldsIndex).TheMeldSuit AndAlso _
         ((Cards(TheRaisedCard).Value = Values.Jack And _
         Cards(Melds(MeldsIndex).TheBottomCard).Value = Values.King) And _
-        Cards(Melds(MeldsIndex).TheTopCard).Value - 1) Then
+        Cards(Melds(MeldsIndex).TheTopCard).Value = Values.Ace) Then
             Melds(MeldsIndex).NumCardsMelded += 1
             Cards(TheRaisedCard).MeldedP = True
             Cards(TheRaisedCard).Position = CardPosition.InMeld   'array structure

@@ -157,13 +157,13 @@ Module ModPlayingTheGame
 
     ''' <summary>
     ''' Adds this round's result to both totals, then settles the game. A win needs one total over
-    ''' 500 and the other under 500. Equal totals over 500 mean another round. In all other cases
-    ''' GameStarted is left unchanged.
+    ''' 500 and the other under 500, or both over 500 and this one the higher. Equal totals over 500
+    ''' mean another round. In all other cases GameStarted is left unchanged.
     ''' </summary>
     Public Sub ActualCheckWinner()
         'The game Is not over just because one player reaches 500 points.
         ' So only if a player has made more than 500 points and the other player has
-        'less than 500 is the game over.
+        'less than 500, or more than 500 but fewer than the first, is the game over.
         Dim CCounter As Short
         ' Round result is meld points minus the points still held in hand, added to the running
         ' total. For example, 85 melded with 20 left in hand adds 65. The result can be negative.
@@ -173,8 +173,8 @@ Module ModPlayingTheGame
 
         ' Both tests are strict, so a total of exactly 500 satisfies neither the "> 500" nor the
         ' "< 500" side.
-        If TotalPoints(1) > 500 And TotalPoints(2) < 500 Then
-            'Players Total score > 500 and Robot has < 500
+        If TotalPoints(1) > 500 And (TotalPoints(2) < 500 Or TotalPoints(2) > 500 And TotalPoints(1) > TotalPoints(2)) Then
+            'Players Total score > 500 and Robot has < 500, or less than the player's
             'Player Wins this hand  and Game.
             For CCounter = 1 To 52
                 With Cards(CCounter)
@@ -196,8 +196,8 @@ Module ModPlayingTheGame
             'Display the two final Scores.
             Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
             MessageBox.Show(My.Settings.PlayersName & " well done, you won that game and the win will be recorded in the statistics.See final scores at top right of screen. ", " Congratulations", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf TotalPoints(2) > 500 And TotalPoints(1) < 500 Then
-            'Robot's Total > 500 and Players < 500 ie
+        ElseIf TotalPoints(2) > 500 And (TotalPoints(1) < 500 Or TotalPoints(1) > 500 And TotalPoints(2) > TotalPoints(1)) Then
+            'Robot's Total > 500 and Players < 500, or less than the robot's, ie
             'The robot Wins
             HandWon = True
             'Possible Game Win for Robot

@@ -384,10 +384,14 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
 
         Dim MyPen As System.Drawing.Pen
         Dim MyPen1 As System.Drawing.Pen
-        MyPen = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, Me.Width = 10)
+        MyPen = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, 10)
         G.DrawLine(MyPen, 0, 147, 950, 147)
-        MyPen1 = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, Me.Width = 10)
+        MyPen1 = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, 10)
         G1.DrawLine(MyPen, 0, 240, 950, 240)
+        MyPen.Dispose()
+        MyPen1.Dispose()
+        G.Dispose()
+        G1.Dispose()
     End Sub
     'End menu select
 

@@ -198,6 +198,40 @@ Public Class PlayerTests
                 Assert.True(SeenAny("Please try again"))
                 Assert.Equal(CardPosition.PlayersHand, Cards(36).Position)
                 Assert.Equal(3, CInt(Melds(1).NumCardsMelded))
+
+                ' The Two and the Ace of Clubs are of the run's suit but fit at neither end.
+                For Each C As Short In New Short() {2, 1}
+                    Seen.Clear()
+                    ClickCard(C)
+                    ClickCard(6)
+                    Assert.True(SeenAny("Please try again"))
+                    Assert.Equal(CardPosition.PlayersHand, Cards(C).Position)
+                Next C
+                Assert.Equal(3, CInt(Melds(1).NumCardsMelded))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_Ace_lays_off_above_a_King_and_a_Jack_below_Queen_King_Ace()
+        OnTable(
+            Sub()
+                NewGamePlayerFirst()
+                Arrange(CardPosition.PlayersHand, 11, 12, 13, 1, 25, 26, 14, 24)
+                ClickCard(AnyCardAt(CardPosition.InStock))
+                ' Jack, Queen and King of Clubs, then the Ace; Queen, King and Ace of Diamonds, then the Jack.
+                Dim Runs As Short()() = {New Short() {11, 12, 13, 1}, New Short() {25, 26, 14, 24}}
+                For M As Integer = 1 To 2
+                    Dim Meld As Short() = Runs(M - 1)
+                    ClickCard(Meld(0))
+                    ClickCard(Meld(1))
+                    ClickCard(Meld(2))
+                    ClickOn("LblMakeMeld_Click")
+                    ClickCard(Meld(3))
+                    ClickCard(Meld(0))
+                    Assert.Equal(CardPosition.InMeld, Cards(Meld(3)).Position)
+                    Assert.True(Cards(Meld(3)).InMeld(M))
+                Next M
+                Assert.False(SeenAny("Please try again"))
             End Sub)
     End Sub
 

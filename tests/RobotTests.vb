@@ -72,7 +72,13 @@ Public Class RobotTests
                 AddDiscard(7, Players.Robot)
                 AddDiscard(44, Players.Robot)
                 Dim Stock As Integer = GetNumCardsStock()
+                ' Where the Seven stands at each move: once taken face down, it is not laid back in the row.
+                Dim Tops As New List(Of Integer)
+                Dim Moved As EventHandler = Sub(S, E) Tops.Add(TheCards(33).Top)
+                AddHandler TheCards(33).LocationChanged, Moved
                 RobotsTurnNow()
+                RemoveHandler TheCards(33).LocationChanged, Moved
+                Assert.DoesNotContain(150, Tops.SkipWhile(Function(T) T <> 165))
                 Assert.True(Cards(33).MeldedB)
                 Assert.Equal(CardPosition.InMeld, Cards(33).Position)
                 Assert.Equal(0, CInt(MultipleIndexTakenR))
@@ -124,9 +130,11 @@ Public Class RobotTests
     <Theory>
     <InlineData(490, 100, True, 1, 0)>      ' the player passes 500 and wins
     <InlineData(100, 490, True, 0, 1)>      ' the robot passes 500 and wins
+    <InlineData(600, 490, True, 1, 0)>      ' both pass 500: the higher total, the player's, wins
+    <InlineData(490, 600, True, 0, 1)>      ' both pass 500: the higher total, the robot's, wins
     <InlineData(490, 490, True, 0, 0)>      ' both reach 510: tied, so another round
     <InlineData(480, 100, False, 0, 0)>     ' exactly 500 is not over 500
-    Public Sub A_game_is_won_over_500_against_under_500_and_a_tie_plays_on(ByVal Player As Short, ByVal Robot As Short, ByVal RoundWon As Boolean, ByVal WinsP As Integer, ByVal WinsB As Integer)
+    Public Sub A_game_is_won_over_500_by_the_higher_total_and_a_tie_plays_on(ByVal Player As Short, ByVal Robot As Short, ByVal RoundWon As Boolean, ByVal WinsP As Integer, ByVal WinsB As Integer)
         OnTable(
             Sub()
                 Dim WonP As Integer = Rummy500.My.Settings.GamesWonP

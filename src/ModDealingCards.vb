@@ -158,8 +158,8 @@ Module ModDealingCards
         SortSouth()
         CardSndSlow()
         ' Points and count are read after the card lands, so they include it.
-        PointsHand(1) = GetPointsHand(Players.Player)
-        NCHand(1) = GetNumCardsHand(Players.Player)
+        PointsHand(Players.Player) = GetPointsHand(Players.Player)
+        NCHand(Players.Player) = GetNumCardsHand(Players.Player)
         DelayMS = My.Settings.Speed
 
     End Sub
@@ -272,7 +272,7 @@ Module ModDealingCards
             Table.GenInfo.Text = My.Settings.PlayersName & "  your turn to play. Click Discard or Stock to take a card."
         End If
 
-        PointsHand(1) = GetPointsHand(Players.Player)
+        PointsHand(Players.Player) = GetPointsHand(Players.Player)
         Dim SingleCardNumber As Short = GetSingleCard()
         Cards(SingleCardNumber).Position = CardPosition.InDiscard
         NCInDiscard = GetNumCardsDiscard()
@@ -331,7 +331,7 @@ Module ModDealingCards
         CardSndSlow()
         NCInStock = GetNumCardsStock()
         Table.LblInstock.Text = "Stock: " & CStr(NCInStock)
-        NCHand(2) = GetNumCardsHand(Players.Robot)
+        NCHand(Players.Robot) = GetNumCardsHand(Players.Robot)
         DelayMS = 120
     End Sub
     Sub DealSouth()
@@ -357,8 +357,8 @@ Module ModDealingCards
 
         NCInStock = GetNumCardsStock()
 
-        PointsHand(1) = GetPointsHand(Players.Player)
-        NCHand(1) = GetNumCardsHand(Players.Player)
+        PointsHand(Players.Player) = GetPointsHand(Players.Player)
+        NCHand(Players.Player) = GetNumCardsHand(Players.Player)
         DelayMS = 120
     End Sub
 End Module

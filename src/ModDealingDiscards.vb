@@ -37,10 +37,10 @@ Module ModDealingDiscards
                 TheCards(HandDiscards(K).CardNumber).BringToFront()
                 Cards(HandDiscards(K).CardNumber).Position = CardPosition.BotsHand
                 SortDiscard()
-                NCHand(2) = ModDealingCards.GetNumCardsHand(Players.Robot)
+                NCHand(Players.Robot) = ModDealingCards.GetNumCardsHand(Players.Robot)
                 NCInDiscard = GetNumCardsDiscard()
                 Table.LblDiscards.Text = "Discards: " & CStr(NCInDiscard)
-                PointsHand(2) = ModDealingCards.GetPointsHand(Players.Robot)
+                PointsHand(Players.Robot) = ModDealingCards.GetPointsHand(Players.Robot)
                 ModDealingCards.SortNorth()
 
             End If
@@ -52,10 +52,10 @@ Module ModDealingDiscards
                 TheCards(HandDiscards(K).CardNumber).BringToFront()
                 PauseIt()
                 Cards(HandDiscards(K).CardNumber).Position = CardPosition.PlayersHand
-                NCHand(1) = ModDealingCards.GetNumCardsHand(Players.Player)
+                NCHand(Players.Player) = ModDealingCards.GetNumCardsHand(Players.Player)
                 NCInDiscard = GetNumCardsDiscard()
                 Table.LblDiscards.Text = "Discards: " & CStr(NCInDiscard)
-                PointsHand(1) = ModDealingCards.GetPointsHand(Players.Player)
+                PointsHand(Players.Player) = ModDealingCards.GetPointsHand(Players.Player)
                 ModDealingCards.SortSouth()
                 CardTakenP = True
             End If

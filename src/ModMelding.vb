@@ -53,9 +53,9 @@ Module ModMelding
         If Who = Players.Player Then
             ' At zero cards AnyWinner runs and DiscardedP is left unset. The flag only blocks a
             ' pickup while the game goes on.
-            NCHand(1) = GetNumCardsHand(Players.Player)
+            NCHand(Players.Player) = GetNumCardsHand(Players.Player)
             'chcek last card and if it has been played, see if go out yet
-            If NCHand(1) = 0 Then
+            If NCHand(Players.Player) = 0 Then
                 AnyWinner()
             Else
                 'If flag is set the human Discarded a card and can not pick up a discard
@@ -76,9 +76,9 @@ Module ModMelding
             SortDiscard()
             PauseIt()
             'Check if you just discarded the last card in your hand and completed play
-            NCHand(2) = GetNumCardsHand(Players.Robot)
+            NCHand(Players.Robot) = GetNumCardsHand(Players.Robot)
             'chcek last card and if it has been played, see if go out yet
-            If NCHand(2) = 0 Then
+            If NCHand(Players.Robot) = 0 Then
                 AnyWinner()
             Else
                 'If flag is set the Robot Discarded a card and can not pick up a discard
@@ -188,15 +188,15 @@ Module ModMelding
         ' Either player can go out by melding their last card, so both hands are checked. For each
         ' hand that is empty, its meld score is posted and AnyWinner runs.
         If GetNumCardsHand(Players.Player) = 0 Then
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Scores: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Scores: " & "" & MeldPoints(Players.Player)
             AnyWinner()
         End If
 
         If GetNumCardsHand(Players.Robot) = 0 Then
-            MeldPoints(2) = GetMeldScores(Players.Robot)
+            MeldPoints(Players.Robot) = GetMeldScores(Players.Robot)
             'Display the robot's meld score.
-            Table.LblMeldScoresB.Text = "Meld Scores: " & "" & MeldPoints(2)
+            Table.LblMeldScoresB.Text = "Meld Scores: " & "" & MeldPoints(Players.Robot)
             AnyWinner()
         End If
         'Reset the timer to the original setting.
@@ -391,9 +391,9 @@ Module ModMelding
             RaisedCard2 = 0
             RaisedCard3 = 0
 
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            PointsHand(1) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -416,16 +416,16 @@ Module ModMelding
             RaisedCard2 = 0
             RaisedCard3 = 0
             SortSouth()
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            PointsHand(1) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
         ElseIf Melds(MeldsIndex).MeldRuns = True AndAlso _
         Cards(TheRaisedCard).Suit = Melds(MeldsIndex).TheMeldSuit AndAlso _
         Cards(TheRaisedCard).Value = Cards(Melds(MeldsIndex).TheTopCard).Value - 1 Then
-            Table.LblMeldScoresP.Text = "Meld Points " & MeldPoints(1)
+            Table.LblMeldScoresP.Text = "Meld Points " & MeldPoints(Players.Player)
             'If the raised card's numeric value is Less than number of top by one
             'So the top card (3) is greater by the raised card (2)
             If Cards(TheRaisedCard).Value = _
@@ -447,9 +447,9 @@ Module ModMelding
             RaisedCard2 = 0
             RaisedCard3 = 0
             SortSouth()
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            PointsHand(1) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -474,9 +474,9 @@ Module ModMelding
             RaisedCard2 = 0
             RaisedCard3 = 0
             SortSouth()
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            PointsHand(1) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -500,9 +500,9 @@ Module ModMelding
             RaisedCard2 = 0
             RaisedCard3 = 0
             SortSouth()
-            MeldPoints(1) = GetMeldScores(Players.Player)
-            PointsHand(1) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(1)
+            MeldPoints(Players.Player) = GetMeldScores(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If

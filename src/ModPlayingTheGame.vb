@@ -61,10 +61,10 @@ Module ModPlayingTheGame
                 PointsHand(BCounter) = 0
                 NCHand(BCounter) = 0
             Next BCounter
-            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
-            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
-            Table.LblMeldScoresP.Text = "Meld Score: " & CStr(MeldPoints(1))
-            Table.LblMeldScoresB.Text = "Meld Score: " & CStr(MeldPoints(2))
+            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
+            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
+            Table.LblMeldScoresP.Text = "Meld Score: " & CStr(MeldPoints(Players.Player))
+            Table.LblMeldScoresB.Text = "Meld Score: " & CStr(MeldPoints(Players.Robot))
         Else
             'if we are just in the middle of a game then we only set the current hand 
             'information back to starting values. 
@@ -76,10 +76,10 @@ Module ModPlayingTheGame
                 'Set NC in hand back to 0.
                 NCHand(Counter) = 0
             Next Counter
-            Table.LblMeldScoresP.Text = "Meld Score: " & CStr(MeldPoints(1))
-            Table.LblMeldScoresB.Text = "Meld Score: " & CStr(MeldPoints(2))
-            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
-            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
+            Table.LblMeldScoresP.Text = "Meld Score: " & CStr(MeldPoints(Players.Player))
+            Table.LblMeldScoresB.Text = "Meld Score: " & CStr(MeldPoints(Players.Robot))
+            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
+            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
         End If
         'Set global variables back to original values.
         HandWon = False
@@ -168,12 +168,12 @@ Module ModPlayingTheGame
         ' Round result is meld points minus the points still held in hand, added to the running
         ' total. For example, 85 melded with 20 left in hand adds 65. The result can be negative.
         ' Each call adds the round again, so this must run only once per round.
-        TotalPoints(1) = TotalPoints(1) + (MeldPoints(1) - PointsHand(1))
-        TotalPoints(2) = TotalPoints(2) + (MeldPoints(2) - PointsHand(2))
+        TotalPoints(Players.Player) = TotalPoints(Players.Player) + (MeldPoints(Players.Player) - PointsHand(Players.Player))
+        TotalPoints(Players.Robot) = TotalPoints(Players.Robot) + (MeldPoints(Players.Robot) - PointsHand(Players.Robot))
 
         ' Both tests are strict, so a total of exactly 500 satisfies neither the "> 500" nor the
         ' "< 500" side.
-        If TotalPoints(1) > 500 And (TotalPoints(2) < 500 Or TotalPoints(2) > 500 And TotalPoints(1) > TotalPoints(2)) Then
+        If TotalPoints(Players.Player) > 500 And (TotalPoints(Players.Robot) < 500 Or TotalPoints(Players.Robot) > 500 And TotalPoints(Players.Player) > TotalPoints(Players.Robot)) Then
             'Players Total score > 500 and Robot has < 500, or less than the player's
             'Player Wins this hand  and Game.
             For CCounter = 1 To 52
@@ -192,11 +192,11 @@ Module ModPlayingTheGame
             My.Settings.GamesWonP = My.Settings.GamesWonP + 1
             My.Settings.Save()
             'statistics saved for player playing.
-            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
+            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
             'Display the two final Scores.
-            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
+            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
             MessageBox.Show(My.Settings.PlayersName & " well done, you won that game and the win will be recorded in the statistics.See final scores at top right of screen. ", " Congratulations", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf TotalPoints(2) > 500 And (TotalPoints(1) < 500 Or TotalPoints(1) > 500 And TotalPoints(2) > TotalPoints(1)) Then
+        ElseIf TotalPoints(Players.Robot) > 500 And (TotalPoints(Players.Player) < 500 Or TotalPoints(Players.Player) > 500 And TotalPoints(Players.Robot) > TotalPoints(Players.Player)) Then
             'Robot's Total > 500 and Players < 500, or less than the robot's, ie
             'The robot Wins
             HandWon = True
@@ -207,19 +207,19 @@ Module ModPlayingTheGame
             My.Settings.Save()
             'Loss recorded by incrementing by one the GameWonB
             'variable.
-            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
+            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
             'Display the two final Scores.
-            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
+            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
             MessageBox.Show(My.Settings.PlayersName & " sadly you lost that game. The loss will be recorded in the statistics.See final scores at top right of screen.", " Oops, you lost that one", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf TotalPoints(1) > 500 And TotalPoints(2) > 500 And TotalPoints(1) = TotalPoints(2) Then
+        ElseIf TotalPoints(Players.Player) > 500 And TotalPoints(Players.Robot) > 500 And TotalPoints(Players.Player) = TotalPoints(Players.Robot) Then
             'Player and Robot both > 500 But are the same.
             ' There is no winner at the moment as they are the same.
             '  So don't change game started and play another round
             'to decide the winner.
             HandWon = True
-            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
+            Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
             'Display the two final Scores.
-            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
+            Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
             MessageBox.Show(My.Settings.PlayersName & " you have both scored more than 500 but the scores are the same. We will therefore play another round to decide the winner.", " Game Tied", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
@@ -241,10 +241,10 @@ Module ModPlayingTheGame
         NCHand(Players.Robot) = GetNumCardsHand(Players.Robot)
         MeldPoints(Players.Player) = GetMeldScores(Players.Player)
         MeldPoints(Players.Robot) = GetMeldScores(Players.Robot)
-        Table.LblMeldScoresB.Text = "Meld Points: " & CStr(MeldPoints(2))
-        Table.LblMeldScoresP.Text = "Meld Points: " & CStr(MeldPoints(1))
-        PointsHand(2) = GetPointsHand(Players.Robot)
-        PointsHand(1) = GetPointsHand(Players.Player)
+        Table.LblMeldScoresB.Text = "Meld Points: " & CStr(MeldPoints(Players.Robot))
+        Table.LblMeldScoresP.Text = "Meld Points: " & CStr(MeldPoints(Players.Player))
+        PointsHand(Players.Robot) = GetPointsHand(Players.Robot)
+        PointsHand(Players.Player) = GetPointsHand(Players.Player)
         NCInStock = GetNumCardsStock
         'Update the number of cards in stock.
 
@@ -285,8 +285,8 @@ Module ModPlayingTheGame
                 End If
             Else
                 'The game hasn't finished yet as GameStarted = True
-                Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(1))
-                Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(2))
+                Table.LblGameScoreP.Text = "Game Score: " & CStr(TotalPoints(Players.Player))
+                Table.LblGameScoreB.Text = "Game Score: " & CStr(TotalPoints(Players.Robot))
                 'Display the two final Scores.
                 For CCounter = 1 To 52
                     With Cards(CCounter)
@@ -344,12 +344,12 @@ Module ModPlayingTheGame
             'Game had The capabilities to use this but it doesn't.
         End If
         'main second-if all OK, we get the meld points.
-        MeldPoints(1) = GetMeldScores(Players.Player)
+        MeldPoints(Players.Player) = GetMeldScores(Players.Player)
         'The points for the player.
-        Table.LblMeldScoresP.Text = "Meld Points: " & CStr(MeldPoints(1))
-        MeldPoints(2) = GetMeldScores(Players.Robot)
+        Table.LblMeldScoresP.Text = "Meld Points: " & CStr(MeldPoints(Players.Player))
+        MeldPoints(Players.Robot) = GetMeldScores(Players.Robot)
         'Again for Robot but after.
-        Table.LblMeldScoresB.Text = "Meld Points: " & CStr(MeldPoints(2))
+        Table.LblMeldScoresB.Text = "Meld Points: " & CStr(MeldPoints(Players.Robot))
         'Now end of the last turn played so no-one can discard until end of this go.
         'ClearDown the Discards ready for the next go by both players.
         'Added 10.01.2012

@@ -81,8 +81,8 @@ Module ModRobot
         CardSndSlow()
         SortNorth()
         NCInStock = GetNumCardsStock()
-        NCHand(2) = GetNumCardsHand(Players.Robot)
-        PointsHand(2) = GetPointsHand(Players.Robot)
+        NCHand(Players.Robot) = GetNumCardsHand(Players.Robot)
+        PointsHand(Players.Robot) = GetPointsHand(Players.Robot)
         Table.LblInstock.Text = "Stock: " & CStr(NCInStock)
         PlacePackStock()
     End Sub
@@ -155,10 +155,10 @@ Module ModRobot
     End Sub
 
     Private Sub RecountRobot()
-        NCHand(2) = GetNumCardsHand(Players.Robot)
-        MeldPoints(2) = GetMeldScores(Players.Robot)
-        PointsHand(2) = GetPointsHand(Players.Robot)
-        Table.LblMeldScoresB.Text = "Meld Points: " & MeldPoints(2)
+        NCHand(Players.Robot) = GetNumCardsHand(Players.Robot)
+        MeldPoints(Players.Robot) = GetMeldScores(Players.Robot)
+        PointsHand(Players.Robot) = GetPointsHand(Players.Robot)
+        Table.LblMeldScoresB.Text = "Meld Points: " & MeldPoints(Players.Robot)
     End Sub
 
     ''' <summary>

@@ -112,8 +112,8 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
                 SortSouth()  'Sort into suit or same
                 'Re-calculate numbers and points 
                 NCInStock = GetNumCardsStock()
-                NCHand(1) = GetNumCardsHand(Players.Player)
-                PointsHand(1) = GetPointsHand(Players.Player)
+                NCHand(Players.Player) = GetNumCardsHand(Players.Player)
+                PointsHand(Players.Player) = GetPointsHand(Players.Player)
                 'Refresh the stock
                 PlacePackStock() 'Refresh the Stock after the  card has been removed
                 ' This flag blocks a second draw and moves later clicks on to the raising branch
@@ -563,11 +563,11 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         Cards(RaisedCard1).MeldedP = True
         Cards(RaisedCard2).MeldedP = True
         Cards(RaisedCard3).MeldedP = True
-        NCHand(1) = GetNumCardsHand(Players.Player)
-        MeldPoints(1) = GetMeldScores(Players.Player) 'Recalc Meld points
-        PointsHand(1) = GetPointsHand(Players.Player)
+        NCHand(Players.Player) = GetNumCardsHand(Players.Player)
+        MeldPoints(Players.Player) = GetMeldScores(Players.Player) 'Recalc Meld points
+        PointsHand(Players.Player) = GetPointsHand(Players.Player)
         GetMeldScores(Players.Player) 'Get reduced points
-        LblMeldScoresP.Text = "Meld Points: " & MeldPoints(1)
+        LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
 
 
         ' The slots are cleared before SortSouth, so the melded cards are not treated as still
@@ -635,8 +635,8 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
             ' opponent.
             If GameStarted = False Or HandWon = True Then Exit Sub
 
-            PointsHand(1) = GetPointsHand(Players.Player)
-            NCHand(1) = GetNumCardsHand(Players.Player)
+            PointsHand(Players.Player) = GetPointsHand(Players.Player)
+            NCHand(Players.Player) = GetNumCardsHand(Players.Player)
 
             ' Turn flags and per-turn state are reset before MainLoop, since the opponent's turn
             ' runs inside that call.
@@ -680,9 +680,9 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
                 Cards(P).MeldedP = False
                 Cards(P).OldPosInRowDiscard = 0
                 Cards(P).Position = CardPosition.InDiscard
-                NCHand(1) = GetNumCardsHand(Players.Player)
+                NCHand(Players.Player) = GetNumCardsHand(Players.Player)
                 NCInDiscard = GetNumCardsDiscard()
-                PointsHand(1) = GetPointsHand(Players.Player)
+                PointsHand(Players.Player) = GetPointsHand(Players.Player)
                 ' Sending cards back undoes the draw, so the player may draw again this turn.
                 CardTakenP = False
                 LblDiscardsBack.Visible = False

@@ -7,7 +7,7 @@ Public Class Help
     ''' <summary>
     ''' The rules are read from an RTF resource each time the form loads.
     ''' </summary>
-    Private Sub EuchreRules_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Help_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RtfRules.Rtf = My.Resources.RUM500RULES
 
 

@@ -117,17 +117,17 @@ Module ModDealingCards
     End Sub
     Sub PlacePackStock()
 
-        Dim TopPos As Short = 0
-        Dim SideToSidePos As Short = 25
+        Dim SideToSidePos As Short = 0
+        Dim TopPos As Short = 25
         For J As Short = 1 To 52
             If Cards(J).Position = CardPosition.InStock Then
                 TheCards(J).Visible = True
-                TheCards(J).Left = TopPos
-                TheCards(J).Top = SideToSidePos
+                TheCards(J).Left = SideToSidePos
+                TheCards(J).Top = TopPos
                 ' Adding 0.51 to a Short rounds back to a whole number, so each card moves one
                 ' pixel: 0.51 becomes 1, then 1.51 becomes 2.
-                TopPos = TopPos + 0.51
                 SideToSidePos = SideToSidePos + 0.51
+                TopPos = TopPos + 0.51
                 'You need to do this 1 card is at times buried.
                 TheCards(J).BringToFront()
             End If
@@ -188,10 +188,10 @@ Module ModDealingCards
 
         If GameStarted = False Then
             ' Int gives 0 or 1, so 1 and 2 are equally likely.
-            Dim PVR As Byte = CType(Int(Rnd() * 2) + 1, Byte)
-            If PVR = 0 Then PVR = 1
+            Dim Cut As Byte = CType(Int(Rnd() * 2) + 1, Byte)
+            If Cut = 0 Then Cut = 1
             ' The robot deals here, so the player, as non-dealer, plays first.
-            If PVR = 1 Then
+            If Cut = 1 Then
 
                 PlayerDeals = False
                 Table.GenInfo.Text = My.Settings.RobotsName & " has got the deal from a cut of the pack. Your turn to play."

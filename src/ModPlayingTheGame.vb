@@ -371,7 +371,7 @@ Module ModPlayingTheGame
         'Making Runs. Only one run.
         CardRunTaken = False
         'Can always add a card but only One card,
-        cardSetTaken = False
+        CardSetTaken = False
         CardAddtaken = False
         DiscardTaken = 0
         MultipleIndexTaken = 0

@@ -22,8 +22,8 @@ Module ModRobot
             If Not CardRunTaken AndAlso FindMeld(True, MultipleIndexTakenR, Meld) Then
                 CardRunTaken = True
                 RobotMelds(Meld, True)
-            ElseIf Not cardSetTaken AndAlso FindMeld(False, MultipleIndexTakenR, Meld) Then
-                cardSetTaken = True
+            ElseIf Not CardSetTaken AndAlso FindMeld(False, MultipleIndexTakenR, Meld) Then
+                CardSetTaken = True
                 RobotMelds(Meld, False)
             End If
             If TurnEnded() Then Exit Sub
@@ -131,27 +131,27 @@ Module ModRobot
     ''' MeldedB and scored for the robot.
     ''' </summary>
     Private Sub RobotMelds(ByVal Meld() As Short, ByVal IsRun As Boolean)
-        Dim [ME] As Byte = CheckMeldFree()
-        Melds([ME]).Started = True
-        Melds([ME]).TheTopCard = Cards(Meld(0)).Value
-        Melds([ME]).TheBottomCard = Cards(Meld(2)).Value
+        Dim FreeMeld As Byte = CheckMeldFree()
+        Melds(FreeMeld).Started = True
+        Melds(FreeMeld).TheTopCard = Cards(Meld(0)).Value
+        Melds(FreeMeld).TheBottomCard = Cards(Meld(2)).Value
         If IsRun Then
-            Melds([ME]).MeldRuns = True
-            Melds([ME]).TheMeldSuit = Cards(Meld(0)).Suit
+            Melds(FreeMeld).MeldRuns = True
+            Melds(FreeMeld).TheMeldSuit = Cards(Meld(0)).Suit
         Else
-            Melds([ME]).MeldSets = True
+            Melds(FreeMeld).MeldSets = True
         End If
-        Melds([ME]).NumCardsMelded = 3
-        Melds([ME]).Finished = True
+        Melds(FreeMeld).NumCardsMelded = 3
+        Melds(FreeMeld).Finished = True
         For Each C As Short In Meld
-            Cards(C).InMeld([ME]) = True
+            Cards(C).InMeld(FreeMeld) = True
             Cards(C).Position = CardPosition.InMeld
             Cards(C).MeldedB = True
             If C = MultipleIndexTakenR Then MultipleIndexTakenR = 0
         Next C
         RecountRobot()
         ' SortMeldsRun lays out sets too, and it ends the round when this meld empties the hand.
-        SortMeldsRun([ME])
+        SortMeldsRun(FreeMeld)
     End Sub
 
     Private Sub RecountRobot()

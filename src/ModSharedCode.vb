@@ -105,7 +105,7 @@ Module ModSharedCode
 
     Public GameStarted, HandWon, PlayerDeals, PlayersTurn, RobotsTurn As Boolean
     Public CardTakenP, DiscardedP, DiscardedB, SortSuits As Boolean
-    Public CardRunTaken, cardSetTaken, CardAddtaken As Boolean
+    Public CardRunTaken, CardSetTaken, CardAddtaken As Boolean
 
     ''' <summary>
     ''' Fills the 52 cards, numbered 13 to a suit from Ace to King, and puts a picture box for each

@@ -312,8 +312,8 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         ' A game in progress needs confirmation. No and Cancel both leave the game untouched.
         If GameStarted = True Then
 
-            Dim YesNo3 As DialogResult = MessageBox.Show(My.Settings.PlayersName & " You are in the middle of a game, are you sure you wish to start a new one?", "Start New Hame?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-            If YesNo3 = System.Windows.Forms.DialogResult.Yes Then
+            Dim YesNo As DialogResult = MessageBox.Show(My.Settings.PlayersName & " You are in the middle of a game, are you sure you wish to start a new one?", "Start New Hame?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            If YesNo = System.Windows.Forms.DialogResult.Yes Then
 
                 GameStarted = False
                 ' HandWon is set before ClearItAll, so the abandoned hand counts as ended.
@@ -400,9 +400,9 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
 
         If GameStarted = True Then
 
-            Dim YesNo3 As DialogResult = MessageBox.Show(My.Settings.PlayersName & " You are in the middle of a game, are you sure you wish to exit?", "Really Leave", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            Dim YesNo As DialogResult = MessageBox.Show(My.Settings.PlayersName & " You are in the middle of a game, are you sure you wish to exit?", "Really Leave", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
-            If YesNo3 = System.Windows.Forms.DialogResult.Yes Then
+            If YesNo = System.Windows.Forms.DialogResult.Yes Then
                 Me.Dispose()
                 Me.Close()
                 Application.Exit()
@@ -438,13 +438,13 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         'Meld 3 cards 
 
         'Get number of cards selected
-        Dim AS1 As Short
+        Dim NumRaised As Short
         'confirm if the player has clicked on 3 cards
-        DelayMs = My.Settings.Speed + 200
-        AS1 = CheckNumberCardsClicked()
+        DelayMS = My.Settings.Speed + 200
+        NumRaised = CheckNumberCardsClicked()
         ' A meld needs exactly 3 raised cards. Any other count resets the selection instead of
         ' guessing which cards were meant.
-        If AS1 <> 3 Then
+        If NumRaised <> 3 Then
             MessageBox.Show(My.Settings.PlayersName & " you have not raised 3 cards. You must click 3 cards to meld. Any mistake on raising cards just click a sort button to put them back", "Too many cards raised", _
                                    MessageBoxButtons.OK, MessageBoxIcon.Error, _
                                    MessageBoxDefaultButton.Button1)
@@ -458,7 +458,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         'Ensure RaisedCard1 is lowest of the three
         Dim RC1 As Short
         Dim IsRun, IsSet, IsSameValue As Boolean
-        Dim [ME] As Byte
+        Dim FreeMeld As Byte
 
         ' Three compare-and-swap steps sort the raised card numbers ascending, because the run
         ' tests below and the meld's top and bottom values assume that order. For example 30, 5,
@@ -504,14 +504,14 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
             'Have three cards of the same suit, let's see if there is a meld
             If RaisedCard1 = RaisedCard2 - 1 And RaisedCard2 = RaisedCard3 - 1 Then
                 IsRun = True
-                [ME] = CheckMeldFree()
+                FreeMeld = CheckMeldFree()
                 IsSet = True
             End If
             ' The Not IsSet guard keeps a run already found from being tested again. Card numbers
             ' such as 14, 25, 26 pass this test, since 25 - 11 = 14 and 26 - 1 = 25.
             If Not IsSet AndAlso (RaisedCard1 = RaisedCard2 - 11 And RaisedCard2 = RaisedCard3 - 1) Then
                 'Possibly have an ace high run, let's see
-                [ME] = CheckMeldFree()
+                FreeMeld = CheckMeldFree()
                 IsRun = True
                 IsSet = True
             End If
@@ -520,7 +520,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         ' alone decides below whether the meld is stored as a run or as a set.
         If Not IsSet AndAlso (Cards(RaisedCard1).Value = Cards(RaisedCard2).Value And Cards(RaisedCard3).Value = Cards(RaisedCard1).Value) Then
             'Have a possible set, check it
-            [ME] = CheckMeldFree()
+            FreeMeld = CheckMeldFree()
             IsSameValue = True
             IsSet = True
         End If
@@ -537,24 +537,24 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         End If
 
         'Find a free meld
-        [ME] = CheckMeldFree()
+        FreeMeld = CheckMeldFree()
         ' The meld slot is marked started and finished at once, with exactly 3 cards. Lay-offs are
         ' added later through CheckCanAddToMeld.
-        Melds([ME]).Started = True
-        Melds([ME]).TheTopCard = Cards(RaisedCard1).Value
-        Melds([ME]).TheBottomCard = Cards(RaisedCard3).Value
+        Melds(FreeMeld).Started = True
+        Melds(FreeMeld).TheTopCard = Cards(RaisedCard1).Value
+        Melds(FreeMeld).TheBottomCard = Cards(RaisedCard3).Value
         If IsRun Then
-            Melds([ME]).MeldRuns = True
-            Melds([ME]).TheMeldSuit = Cards(RaisedCard1).Suit
-            Melds([ME]).NumCardsMelded = 3
+            Melds(FreeMeld).MeldRuns = True
+            Melds(FreeMeld).TheMeldSuit = Cards(RaisedCard1).Suit
+            Melds(FreeMeld).NumCardsMelded = 3
         Else
-            Melds([ME]).MeldSets = True
-            Melds([ME]).NumCardsMelded = 3
+            Melds(FreeMeld).MeldSets = True
+            Melds(FreeMeld).NumCardsMelded = 3
         End If
-        Melds([ME]).Finished = True
-        Cards(RaisedCard1).InMeld([ME]) = True
-        Cards(RaisedCard2).InMeld([ME]) = True
-        Cards(RaisedCard3).InMeld([ME]) = True
+        Melds(FreeMeld).Finished = True
+        Cards(RaisedCard1).InMeld(FreeMeld) = True
+        Cards(RaisedCard2).InMeld(FreeMeld) = True
+        Cards(RaisedCard3).InMeld(FreeMeld) = True
 
         Cards(RaisedCard1).Position = CardPosition.InMeld
         Cards(RaisedCard2).Position = CardPosition.InMeld
@@ -576,7 +576,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         RaisedCard2 = 0
         RaisedCard3 = 0
         'Clean up behind and sort out the cards in the meld
-        SortMeldsRun([ME])
+        SortMeldsRun(FreeMeld)
 
         SortSouth()
 
@@ -589,7 +589,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim X As Short
 
         ' Discarding uses the same lengthened delay as melding, Speed + 200.
-        DelayMs = My.Settings.Speed + 200
+        DelayMS = My.Settings.Speed + 200
         If CheckNumberCardsClicked() = 0 Then 'Get number of cards selected
             MessageBox.Show(My.Settings.PlayersName & " first click on the card you wish to discard and then click here again", "No card clicked", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -715,9 +715,9 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
     End Sub
     'Change names
     Private Sub ChangeYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeYourNameToolStripMenuItem.Click
-        Dim xInfo As String = InputBox("Please enter your name here", "Your Name")
+        Dim NewName As String = InputBox("Please enter your name here", "Your Name")
         ' The name is saved straight away, so it persists across runs.
-        My.Settings.PlayersName = xInfo
+        My.Settings.PlayersName = NewName
         My.Settings.Save()
         LblPName.Text = My.Settings.PlayersName
         LblNameP.Text = My.Settings.PlayersName
@@ -725,8 +725,8 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
     'Change name
 
     Private Sub ChangeOpponentNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeOpponentNameToolStripMenuItem.Click
-        Dim yInfo As String = InputBox("Please enter your opponent's name", "Opponent Name")
-        My.Settings.RobotsName = yInfo
+        Dim NewName As String = InputBox("Please enter your opponent's name", "Opponent Name")
+        My.Settings.RobotsName = NewName
         My.Settings.Save()
         LblBotName.Text = My.Settings.RobotsName
         LblNameB.Text = My.Settings.RobotsName
@@ -773,14 +773,14 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
     'Erase stats
     Private Sub EraseGameStatsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EraseGameStatsToolStripMenuItem.Click
         'Erase all statistics
-        Dim myVar As Integer
-        myVar = MsgBox(My.Settings.PlayersName & " are you sure you wish to clear all the statistics?", MsgBoxStyle.YesNo, "Confirm erase statistics!")
+        Dim Response As Integer
+        Response = MsgBox(My.Settings.PlayersName & " are you sure you wish to clear all the statistics?", MsgBoxStyle.YesNo, "Confirm erase statistics!")
         ' Only Yes resets the counters, and the reset is saved at once.
-        If myVar = vbYes Then
+        If Response = vbYes Then
             My.Settings.GamesWonB = 0
             My.Settings.GamesWonP = 0
             My.Settings.Save()
-        ElseIf myVar = vbNo Then
+        ElseIf Response = vbNo Then
             Exit Sub 'Change nothing    
         End If
 

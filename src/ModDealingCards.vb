@@ -224,7 +224,7 @@ Module ModDealingCards
     Sub DealCards()
         ' Hides every card first so none from the last round stays on the table.
         For K As Short = 1 To 52
-            TheCards(K).Visible = 0
+            TheCards(K).Visible = False
         Next K
 
         Table.BtnSortSame.Visible = False

@@ -189,14 +189,14 @@ Module ModMelding
         ' hand that is empty, its meld score is posted and AnyWinner runs.
         If GetNumCardsHand(Players.Player) = 0 Then
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Scores: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Scores: " & MeldPoints(Players.Player)
             AnyWinner()
         End If
 
         If GetNumCardsHand(Players.Robot) = 0 Then
             MeldPoints(Players.Robot) = GetMeldScores(Players.Robot)
             'Display the robot's meld score.
-            Table.LblMeldScoresB.Text = "Meld Scores: " & "" & MeldPoints(Players.Robot)
+            Table.LblMeldScoresB.Text = "Meld Scores: " & MeldPoints(Players.Robot)
             AnyWinner()
         End If
         'Reset the timer to the original setting.
@@ -279,8 +279,6 @@ Module ModMelding
         ' sort, since a set shares one value.
         Dim BaseLeft As Int16  'left coordinate - module level var
         Dim TopOffSet As Int16 'top coordinate or starting point moving down is
-        Dim LeftOffset As Integer  'not used as all cards in result set are vert.
-        'in same column, simply stacked rows on top of each other
         Dim I As Int16   'for loop index
         Dim MeldPieces() As Int32  'points to array of cards in sort order
         Dim Cnt As Int32 'local counter is set to Melds(x).NumCardsMelded
@@ -323,21 +321,19 @@ Module ModMelding
         ' entries stay 0.
         ReDim MeldPieces(Melds(MeldsIndex).NumCardsMelded)
         For I = 1 To 52 Step 1
-            With Cards(I)
-                If Cards(I).InMeld(MeldsIndex) = True Then
-                    'The card from the Cards array will always need to go back to the
-                    'hand - The position (1-52) the card has in the hand is 
-                    'PosInRowHand because i is the subcript of the arrray Cards() the
-                    'hand is represented by. So set PosInRowHand equal to Cards(I)
-                    Cnt = Cnt + 1
-                    MeldPieces(Cnt) = I
-                    ' Stop once NumCardsMelded cards are found, so further cards flagged for this
-                    ' meld cannot write past the end of MeldPieces.
-                    If Cnt = Melds(MeldsIndex).NumCardsMelded Then
-                        Exit For
-                    End If
+            If Cards(I).InMeld(MeldsIndex) = True Then
+                'The card from the Cards array will always need to go back to the
+                'hand - The position (1-52) the card has in the hand is 
+                'PosInRowHand because i is the subcript of the arrray Cards() the
+                'hand is represented by. So set PosInRowHand equal to Cards(I)
+                Cnt = Cnt + 1
+                MeldPieces(Cnt) = I
+                ' Stop once NumCardsMelded cards are found, so further cards flagged for this
+                ' meld cannot write past the end of MeldPieces.
+                If Cnt = Melds(MeldsIndex).NumCardsMelded Then
+                    Exit For
                 End If
-            End With
+            End If
         Next
 
         For I = 1 To UBound(MeldPieces) Step 1
@@ -393,7 +389,7 @@ Module ModMelding
 
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
             PointsHand(Players.Player) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -418,7 +414,7 @@ Module ModMelding
             SortSouth()
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
             PointsHand(Players.Player) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -449,7 +445,7 @@ Module ModMelding
             SortSouth()
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
             PointsHand(Players.Player) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -476,7 +472,7 @@ Module ModMelding
             SortSouth()
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
             PointsHand(Players.Player) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If
@@ -502,7 +498,7 @@ Module ModMelding
             SortSouth()
             MeldPoints(Players.Player) = GetMeldScores(Players.Player)
             PointsHand(Players.Player) = GetPointsHand(Players.Player)
-            Table.LblMeldScoresP.Text = "Meld Points: " & "" & MeldPoints(Players.Player)
+            Table.LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
             If GetNumCardsHand(Players.Player) = 0 Then
                 AnyWinner()
             End If

@@ -12,10 +12,6 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim P As Short    ' Position in row for Discard
         Dim B As Short  'Card clicked on
 
-        C = 0
-
-        B = -1
-
         ' The control's Tag holds the card number, and that number indexes both Cards and
         ' TheCards.
         B = sender.Tag  'The card number selected by player
@@ -378,20 +374,14 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         'Drawing Line subroutine 
 
         Dim G As System.Drawing.Graphics
-        Dim G1 As System.Drawing.Graphics
         G = Me.CreateGraphics()
-        G1 = Me.CreateGraphics
 
         Dim MyPen As System.Drawing.Pen
-        Dim MyPen1 As System.Drawing.Pen
         MyPen = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, 10)
         G.DrawLine(MyPen, 0, 147, 950, 147)
-        MyPen1 = New System.Drawing.Pen(System.Drawing.Color.Aquamarine, 10)
-        G1.DrawLine(MyPen, 0, 240, 950, 240)
+        G.DrawLine(MyPen, 0, 240, 950, 240)
         MyPen.Dispose()
-        MyPen1.Dispose()
         G.Dispose()
-        G1.Dispose()
     End Sub
     'End menu select
 
@@ -566,7 +556,6 @@ ByVal e As System.Windows.Forms.MouseEventArgs)
         NCHand(Players.Player) = GetNumCardsHand(Players.Player)
         MeldPoints(Players.Player) = GetMeldScores(Players.Player) 'Recalc Meld points
         PointsHand(Players.Player) = GetPointsHand(Players.Player)
-        GetMeldScores(Players.Player) 'Get reduced points
         LblMeldScoresP.Text = "Meld Points: " & MeldPoints(Players.Player)
 
 

@@ -175,10 +175,8 @@ Module ModDealingCards
         Do Until CardSel = True
             ' Int gives 0 to 51, so each of the 52 card numbers is equally likely.
             CardRv = CType(Int(Rnd() * 52) + 1, Short)
-            If CardRv <> 0 Then
-                If Cards(CardRv).Position = CardPosition.InStock Then
-                    CardSel = True
-                End If
+            If Cards(CardRv).Position = CardPosition.InStock Then
+                CardSel = True
             End If
         Loop
         Return CardRv
@@ -189,7 +187,6 @@ Module ModDealingCards
         If GameStarted = False Then
             ' Int gives 0 or 1, so 1 and 2 are equally likely.
             Dim Cut As Byte = CType(Int(Rnd() * 2) + 1, Byte)
-            If Cut = 0 Then Cut = 1
             ' The robot deals here, so the player, as non-dealer, plays first.
             If Cut = 1 Then
 
